@@ -68,9 +68,9 @@ Partial Public Class FormM
 
                             Dim Bmp As Bitmap
 
-                            ' Cropping, watermarking and renaming run only while LabelProVersion
-                            ' is hidden. Otherwise the image is only resized.
-                            If ChBxCropImage.Checked = True And Me.LabelProVersion.Visible = False Then
+                            ' Cropping, watermarking and renaming run only while the pro features
+                            ' are enabled. Otherwise the image is only resized.
+                            If ChBxCropImage.Checked = True And Freeversion = False Then
 
                                 Dim SizeMax As Size = New Size(GetCropSize(ImgFile.Size, 1.0F))
                                 Dim LocH As Size = New Size(GetCropLocation(ImgFile.Size, 1.0F))
@@ -95,7 +95,7 @@ Partial Public Class FormM
                                 End If
                             End If
 
-                            If Me.LabelProVersion.Visible = False Then
+                            If Freeversion = False Then
 
                                 If RBtnWMPicture.Checked = True Then
 
@@ -300,7 +300,7 @@ Partial Public Class FormM
 
                             ImageLoc = tempLoc
 
-                            If LabelProVersion.Visible = False Then
+                            If Freeversion = False Then
 
                                 If RBtnRenameNo.Checked = True Then
 

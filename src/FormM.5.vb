@@ -633,6 +633,18 @@ Partial Public Class FormM
         End If
     End Sub
 
+    Private Sub PBxCropWindow_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PBxCropWindow.MouseDown
+        ' Screen positions, as DrawCropRectangle reads them. The release point of an earlier drag
+        ' is cleared so Timer1 follows the cursor until this drag ends.
+        MouseDownLoc = PBxCropWindow.PointToScreen(e.Location)
+        MouseUpLoc = Point.Empty
+        Timer1.Start()
+    End Sub
+
+    Private Sub PBxCropWindow_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PBxCropWindow.MouseUp
+        MouseUpLoc = PBxCropWindow.PointToScreen(e.Location)
+    End Sub
+
     Private Sub ChBxOutline_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChBxOutline.CheckedChanged
         RedrawPreview()
 

@@ -8,7 +8,7 @@ Module Licencing
     Private DefdateVal As String
     Public TrialShown As Boolean
     Public TillNowProcessed As Long
-    Private Freeversion As Boolean
+    Public Freeversion As Boolean
     Private CompName As String
     Public Function NPCCuser(ByRef register As Boolean) As Boolean
         CompName = System.Net.Dns.GetHostName()
@@ -26,10 +26,12 @@ Module Licencing
 
     Public Sub EnableProFeatures()
         FormM.LabelProVersion.Visible = False
+        Freeversion = False
     End Sub
 
     Public Sub DisableProFeatures()
         FormM.LabelProVersion.Visible = True
+        Freeversion = True
     End Sub
 
     Public Sub CheckInstDate()
