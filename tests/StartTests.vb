@@ -20,4 +20,20 @@ Public Class StartTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AboutShowsTitleAndVersion()
+        Ui.Run(Sub()
+                   Dim f = ShowFormM()
+                   Dim about As String() = Nothing
+                   Answering(Sub() f.AboutToolStripMenuItem.PerformClick(),
+                             Function(w, text)
+                                 Dim box = CType(w, AboutBox1)
+                                 about = {box.LabelProductName.Text, box.LabelVersion.Text}
+                                 box.OKButton.PerformClick()
+                                 Return DialogResult.None
+                             End Function)
+                   Assert.Equal({"Zipsizer", "Version 1.0.0.0"}, about)
+               End Sub)
+    End Sub
+
 End Class
