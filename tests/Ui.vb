@@ -157,19 +157,39 @@ Module Ui
     End Function
 
     ''' <summary>
-    ''' Counts the pixels of an image file, within area when one is given, that match.
+    ''' Counts the pixels of an image (a file, or a bitmap), within area when one is given, that match.
     ''' </summary>
     Function CountPixels(file As String, match As Func(Of Color, Boolean), Optional area As Rectangle = Nothing) As Integer
         Using b As New Bitmap(file)
-            If area.IsEmpty Then area = New Rectangle(Point.Empty, b.Size)
-            Dim n = 0
-            For x = area.Left To area.Right - 1
-                For y = area.Top To area.Bottom - 1
-                    If match(b.GetPixel(x, y)) Then n += 1
-                Next
-            Next
-            Return n
+            Return CountPixels(b, match, area)
         End Using
+    End Function
+
+    Function CountPixels(b As Bitmap, match As Func(Of Color, Boolean), Optional area As Rectangle = Nothing) As Integer
+        If area.IsEmpty Then area = New Rectangle(Point.Empty, b.Size)
+        Dim n = 0
+        For x = area.Left To area.Right - 1
+            For y = area.Top To area.Bottom - 1
+                If match(b.GetPixel(x, y)) Then n += 1
+            Next
+        Next
+        Return n
+    End Function
+
+    Function IsRed(c As Color) As Boolean
+        Return c.R > 150 AndAlso c.G < 100 AndAlso c.B < 100
+    End Function
+
+    ''' <summary>
+    ''' What a control shows on the screen, with what the program drew on it directly.
+    ''' </summary>
+    Function OnScreen(control As Control) As Bitmap
+        Application.DoEvents()
+        Dim shot As New Bitmap(control.Width, control.Height)
+        Using g = Graphics.FromImage(shot)
+            g.CopyFromScreen(control.PointToScreen(Point.Empty), Point.Empty, control.Size)
+        End Using
+        Return shot
     End Function
 
     ''' <summary>
