@@ -293,7 +293,7 @@ Public Class AdvancedTests
     End Sub
 
     <Fact>
-    Public Sub CropSizeFollowsUnitAndFallsBack()
+    Public Sub CropSizeFollowsTheUnit()
         Ui.Run(Sub()
                    Dim f = ShowFormM()
                    f.CmBxCropUnit.Text = "Pixels"

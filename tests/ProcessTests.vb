@@ -113,17 +113,26 @@ Public Class ProcessTests
                End Sub)
     End Sub
 
+    ''' <summary>
+    ''' FormM on a folder of count 900x700 images, so that a run can be caught while it goes on.
+    ''' </summary>
+    Private Shared Function OnManyImages(count As Integer, ByRef out As String) As FormM
+        Dim src = NewFolder()
+        out = NewFolder()
+        For i = 1 To count
+            MakeImage(Path.Combine(src, "p" & i & ".png"), 900, 700)
+        Next
+        Dim f = ShowFormM()
+        f.TbxFolderPath.Text = src
+        f.TbxOutputFolder.Text = out
+        Return f
+    End Function
+
     <Fact>
     Public Sub CancelStopsAfterTheCurrentFile()
         Ui.Run(Sub()
-                   Dim src = NewFolder(), out = NewFolder()
-                   For i = 1 To 30
-                       MakeImage(Path.Combine(src, "p" & i & ".png"), 900, 700)
-                   Next
-                   Dim f = ShowFormM()
-                   f.TbxFolderPath.Text = src
-                   f.TbxOutputFolder.Text = out
-                   f.CmBxSelectSize.Text = "800"
+                   Dim out As String = Nothing
+                   Dim f = OnManyImages(30, out)
                    Dim shown = StartProcess(f, duringRun:=Sub() f.BtnCancel.PerformClick())
                    Dim saved = Directory.GetFiles(out).Length
                    Assert.InRange(saved, 1, 29)
@@ -134,17 +143,13 @@ Public Class ProcessTests
     <Fact>
     Public Sub StatusTabAndPreviewFollowTheRun()
         Ui.Run(Sub()
-                   Dim src = NewFolder(), out = NewFolder()
-                   For i = 1 To 20
-                       MakeImage(Path.Combine(src, "p" & i & ".png"), 900, 700)
-                   Next
-                   Dim f = ShowFormM()
-                   f.TbxFolderPath.Text = src
-                   f.TbxOutputFolder.Text = out
+                   Dim out As String = Nothing
+                   Dim f = OnManyImages(20, out)
                    Dim previewed As Size
                    StartProcess(f, Function(w, text)
                                        If text <> "Preview" Then Return DialogResult.No
-                                       Do While previewed.IsEmpty
+                                       Dim until = Now.AddSeconds(20)
+                                       Do While previewed.IsEmpty AndAlso Now < until
                                            Application.DoEvents()
                                            Dim shown = Zipsizer.My.MyProject.Forms.FrmPreview.PBxPreview.Image
                                            If shown IsNot Nothing Then previewed = shown.Size
