@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Threading
 
 ''' <summary>
-''' Runs each test on a UI thread of its own and answers the modal windows that the program opens.
+''' Runs the tests on one shared UI thread and answers the modal windows that the program opens.
 ''' </summary>
 Module Ui
 
