@@ -163,7 +163,7 @@ Partial Public Class FormM
                     MsgBox("The selected file is not a valid format!!!", MsgBoxStyle.Critical, MyAppname)
                     ' A rejected file falls back to "no watermark" only when no earlier picture is
                     ' set. Otherwise the previous picture stays.
-                    If LblWMPictureFile.Text = "" Then
+                    If LblWMPictureFile.Text = "." Or LblWMPictureFile.Text = "" Then
                         RBtnNoWM.Checked = True
                     End If
                 End If

@@ -82,7 +82,7 @@ Module Licencing
         Dim DefWExDt As String = EnCrypt("01/01/2010")
         Dim RegStatus As String = EnCrypt("NoKey")
         Try
-            wExDate = DeCrypt(GetSetting(MyAppname, "Class", "exD", DefWExDt))
+            wExDate = DeCrypt(GetSetting(MyAppname, "Class", "exD", ""))
             WRegStatus = DeCrypt(GetSetting(MyAppname, "Class", "Key", RegStatus))
 
             UseStatus = DeCrypt(GetSetting(MyAppname, "Class", "Free", UseStatus))

@@ -63,8 +63,8 @@ Public Class AdvancedTests
                    Dim refused = Answering(Sub() f.RBtnWMPicture.Checked = True,
                                            Function(w, text) If(text.StartsWith("The selected file"), DialogResult.OK, Choose(f.OpenFileDialog1, notes)(w, text)))
                    Assert.Equal("The selected file is not a valid format!!!", refused.Last())
-                   Assert.Equal(".", f.LblWMPictureFile.Text)
-                   f.RBtnNoWM.Checked = True
+                   Assert.True(f.RBtnNoWM.Checked)
+                   Assert.Contains("1 File Processed.", StartProcess(f).Single())
                    Answering(Sub() f.RBtnWMPicture.Checked = True, Choose(f.OpenFileDialog1, logo))
                    Assert.Equal(logo, f.LblWMPictureFile.Text)
                    f.NUDWMSizMax.Value = 50
@@ -237,8 +237,7 @@ Public Class AdvancedTests
         For Each expired In {False, True}
             Ui.Run(Sub()
                        If expired Then
-                           SaveSetting(MyAppname, "Class", "InstDate", Today.AddDays(-197))
-                           SaveSetting(MyAppname, "Class", "ChkDate", Today.AddDays(-1))
+                           TrialBegun(197, 1)
                        End If
                        Dim out As String = Nothing
                        Dim f = OnWhiteImage(out)

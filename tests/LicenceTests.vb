@@ -46,10 +46,22 @@ Public Class LicenceTests
     End Sub
 
     <Fact>
+    Public Sub FirstStartBeginsTheTrialAndALaterStartKeepsIt()
+        Ui.Run(Sub()
+                   ShowFormM()
+                   Assert.Equal(Today, CDate(GetSetting(MyAppname, "Class", "InstDate", "")))
+                   Assert.Equal(Today, CDate(GetSetting(MyAppname, "Class", "ChkDate", "")))
+                   SaveSetting(MyAppname, "Class", "InstDate", Today.AddDays(-5))
+                   intialload()
+                   Assert.Equal(Today.AddDays(-5), CDate(GetSetting(MyAppname, "Class", "InstDate", "")))
+                   Assert.Equal(Today.AddDays(-5), InstDate)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TrialRemindsAfter90DaysAndDropsProFeaturesAfter180()
         Ui.Run(Sub()
-                   SaveSetting(MyAppname, "Class", "InstDate", Today.AddDays(-100))
-                   SaveSetting(MyAppname, "Class", "ChkDate", Today.AddDays(-40))
+                   TrialBegun(100, 40)
                    Dim shown = Answering(Sub() ShowFormM(), DialogResult.Cancel)
                    Assert.Equal(2, shown.Count)
                    Assert.StartsWith("Please consider registering the product. The product is in use for more than 100 days", shown(0))
@@ -57,8 +69,7 @@ Public Class LicenceTests
                    Assert.False(Freeversion)
                End Sub)
         Ui.Run(Sub()
-                   SaveSetting(MyAppname, "Class", "InstDate", Today.AddDays(-200))
-                   SaveSetting(MyAppname, "Class", "ChkDate", Today.AddDays(-1))
+                   TrialBegun(200, 1)
                    Dim f = ShowFormM()
                    f.TabMain.SelectTab("TabAdvanced")
                    Assert.True(f.LabelProVersion.Visible)

@@ -112,6 +112,16 @@ Module Ui
                          End Sub, If(reply, Function(w, text) DialogResult.No))
     End Function
 
+    ''' <summary>
+    ''' Leaves the settings as a first start saves them (through the program's own intialload), then
+    ''' dates the trial's start and its last reminder back by the given days.
+    ''' </summary>
+    Sub TrialBegun(installedDaysAgo As Integer, checkedDaysAgo As Integer)
+        Licencing.intialload()
+        SaveSetting(MyAppname, "Class", "InstDate", Today.AddDays(-installedDaysAgo))
+        SaveSetting(MyAppname, "Class", "ChkDate", Today.AddDays(-checkedDaysAgo))
+    End Sub
+
     Function NewFolder() As String
         Dim folder = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(folder)
