@@ -79,10 +79,10 @@ Module Licencing
         Dim WRegStatus As String
         WRegStatus = "NoKey"
         Dim wInstDate As DateTime = Today
-        Dim DefWExDt As String = EnCrypt("01/01/2010")
+        Dim DefWExDt As String = ""
         Dim RegStatus As String = EnCrypt("NoKey")
         Try
-            wExDate = DeCrypt(GetSetting(MyAppname, "Class", "exD", ""))
+            wExDate = DeCrypt(GetSetting(MyAppname, "Class", "exD", DefWExDt))
             WRegStatus = DeCrypt(GetSetting(MyAppname, "Class", "Key", RegStatus))
 
             UseStatus = DeCrypt(GetSetting(MyAppname, "Class", "Free", UseStatus))
