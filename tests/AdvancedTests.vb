@@ -60,8 +60,9 @@ Public Class AdvancedTests
                    Dim logo = MakeImage(Path.Combine(other, "logo.png"), 100, 50, Color.Red)
                    Dim notes = Path.Combine(other, "logo.txt")
                    File.WriteAllText(notes, "no picture")
+                   Dim pickNotes = Choose(f.OpenFileDialog1, notes)
                    Dim refused = Answering(Sub() f.RBtnWMPicture.Checked = True,
-                                           Function(w, text) If(text.StartsWith("The selected file"), DialogResult.OK, Choose(f.OpenFileDialog1, notes)(w, text)))
+                                           Function(w, text) If(text.StartsWith("The selected file"), DialogResult.OK, pickNotes(w, text)))
                    Assert.Equal("The selected file is not a valid format!!!", refused.Last())
                    Assert.True(f.RBtnNoWM.Checked)
                    Assert.Contains("1 File Processed.", StartProcess(f).Single())

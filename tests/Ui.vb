@@ -211,9 +211,12 @@ Module Ui
 
     ''' <summary>
     ''' Answers a file dialog of the program as a person would: types the files' names into it and
-    ''' clicks its Open button.
+    ''' clicks its Open button. Call it before the dialog opens: the dialog then opens in an empty
+    ''' folder, since Mono's dialog can hang when Open is clicked while it still makes the
+    ''' thumbnails of the pictures in the folder that it shows.
     ''' </summary>
     Function Choose(dialog As FileDialog, ParamArray files() As String) As Func(Of Form, String, DialogResult)
+        dialog.FileName = Path.Combine(NewFolder(), "none")
         Return Function(w, text)
                    Dim part = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
                    CType(part("fileNameComboBox"), ComboBox).Text = String.Join(" ", files.Select(Function(p) """" & p & """"))
