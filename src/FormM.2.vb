@@ -10,6 +10,7 @@ Partial Public Class FormM
             ' it once the thumbnail exists. A missing or unreadable path throws here.
             Using dummyFileStream As System.Drawing.Image = System.Drawing.Image.FromFile(LblNewFilename.Text)
                 ' The thumbnail is always 120 by 120, so non-square sources come out stretched.
+                If PBxThumbnail.Image IsNot Nothing Then PBxThumbnail.Image.Dispose()
                 PBxThumbnail.Image = dummyFileStream.GetThumbnailImage(120, 120, callb, Nothing)
             End Using
             'Put new Filename into preview form part:

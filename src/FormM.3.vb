@@ -55,16 +55,19 @@ Partial Public Class FormM
                         ' A Bitmap loaded from a path keeps that file open until it is disposed.
                         Using ImgFile As Bitmap = New Bitmap(FullFileName)
 
-                            TBxImageWidth.Text = ImgFile.Width
-                            TBxImageHeight.Text = ImgFile.Height
+                            ' The controls belong to the UI thread, so they are written there.
+                            Invoke(Sub()
+                                       TBxImageWidth.Text = ImgFile.Width
+                                       TBxImageHeight.Text = ImgFile.Height
 
-                            TBxCurrentFile.Text = FullFileName
-                            ' Bytes to whole KB, e.g. 153600 gives 150.
-                            TbxFileSize.Text = Math.Round(MyFile.Cells("Size").Value / 1024, 0)
-                            TbxFileName.Text = MyFile.Cells("FileName").Value
+                                       TBxCurrentFile.Text = FullFileName
+                                       ' Bytes to whole KB, e.g. 153600 gives 150.
+                                       TbxFileSize.Text = Math.Round(MyFile.Cells("Size").Value / 1024, 0)
+                                       TbxFileName.Text = MyFile.Cells("FileName").Value
 
 
-                            FrmPreview.ToolStripStatusLabelFilePath.Text = MyFile.Cells("FileName").Value
+                                       FrmPreview.ToolStripStatusLabelFilePath.Text = MyFile.Cells("FileName").Value
+                                   End Sub)
 
                             Dim Bmp As Bitmap
 
@@ -122,7 +125,9 @@ Partial Public Class FormM
 
                                         Dim sz As Size = New Size(New_Siz, New_Siz)
 
-                                        imfile = ResizeImage(imfile, sz, True)
+                                        Dim WMFile As Bitmap = imfile
+                                        imfile = ResizeImage(WMFile, sz, True)
+                                        WMFile.Dispose()
 
                                         Dim gfxRef As Graphics = Graphics.FromImage(image:=Bmp)
 
@@ -164,6 +169,8 @@ Partial Public Class FormM
                                                 gfxRef.DrawImage(imfile, x1, x2, imfile.Width, imfile.Height)
 
                                         End Select
+                                        gfxRef.Dispose()
+                                        imfile.Dispose()
 
                                     End If
 
@@ -191,9 +198,9 @@ Partial Public Class FormM
                                         gfxRef.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
                                         gfxRef.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
                                         Dim b As Brush
-                                        ' Both coordinates are filled in by the position Select
-                                        ' below.
-                                        Dim x1, x2 As Single
+                                        ' Both coordinates start at the anchor. The position Select
+                                        ' below moves only the ones that depend on the text size.
+                                        Dim x1 As Single = LocX.Width, x2 As Single = LocX.Height
 
                                         b = GetBrushForText()
 
@@ -274,6 +281,7 @@ Partial Public Class FormM
                                                 b.Dispose()
                                             End If
                                         End Try
+                                        gfxRef.Dispose()
                                     End If
 
                                 ElseIf RBtnNoWM.Checked = True Then
@@ -286,10 +294,10 @@ Partial Public Class FormM
 
                             ImageExt = MyFile.Cells("Extension").Value
                             Dim ImageName As String = MyFile.Cells("FileName").Value
-                            ' InStr gives the 1-based start of the file name inside the output
-                            ' path, or 0 if the name is absent. All rename arithmetic below counts
-                            ' from it: ImgLoc - 1 is the length of the folder part.
-                            Dim ImgLoc As Integer = InStr(ImageLoc, ImageName)
+                            ' InStrRev gives the 1-based start of the file name at the end of the
+                            ' output path, or 0 if the name is absent. All rename arithmetic below
+                            ' counts from it: ImgLoc - 1 is the length of the folder part.
+                            Dim ImgLoc As Integer = InStrRev(ImageLoc, ImageName)
                             Dim LenExt As Integer = Len(ImageExt)
 
                             ' Drops the extension by the character count of the Extension cell.
@@ -364,23 +372,31 @@ Partial Public Class FormM
                             Dim FileExt As String
 
                             FileExt = "jpg"
+                            ' Without compression the image is saved in the format of the chosen
+                            ' extension, and "same format" keeps the source's.
+                            Dim SaveFormat As Imaging.ImageFormat = ImgFile.RawFormat
 
                             Select Case LCase(CmbxOutputFormat.Text)
 
                                 Case ".jpg"
                                     ImageLoc = ImageLoc & ".jpg"
+                                    SaveFormat = Imaging.ImageFormat.Jpeg
 
                                 Case ".png"
                                     ImageLoc = ImageLoc & ".png"
+                                    SaveFormat = Imaging.ImageFormat.Png
 
                                 Case ".bmp"
                                     ImageLoc = ImageLoc & ".bmp"
+                                    SaveFormat = Imaging.ImageFormat.Bmp
 
                                 Case ".gif"
                                     ImageLoc = ImageLoc & ".gif"
+                                    SaveFormat = Imaging.ImageFormat.Gif
 
                                 Case ".tif"
                                     ImageLoc = ImageLoc & ".tif"
+                                    SaveFormat = Imaging.ImageFormat.Tiff
 
                                 Case "same format"
                                     ImageLoc = ImageLoc & MyFile.Cells("Extension").Value
@@ -399,7 +415,7 @@ Partial Public Class FormM
                                 End If
 
                             Else
-                                Bmp.Save(ImageLoc)
+                                Bmp.Save(ImageLoc, SaveFormat)
                                 Pass = True
                             End If
 

@@ -53,10 +53,10 @@ Partial Public Class FormM
         If RBtnSFolder.Checked = True Then
             If TbxFolderPath.Text <> "" Then
                 If ChBxSubFolders.Checked = True Then
-                    ' InStr is a case-sensitive substring test. Any output path that contains the
-                    ' source text counts as inside it, for example C:\Photos2 for source
-                    ' C:\Photos.
-                    If InStr(1, TbxOutputFolder.Text, TbxFolderPath.Text) > 0 Then
+                    ' InStr is a case-sensitive substring test. Both paths end in one separator
+                    ' first, so C:\Photos\Out counts as inside source C:\Photos, and C:\Photos2
+                    ' does not.
+                    If InStr(1, TbxOutputFolder.Text & Path.DirectorySeparatorChar, TbxFolderPath.Text.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar) > 0 Then
                         MsgBox("The Output Folder cannot be within Source Folder!", MsgBoxStyle.Critical, MyAppname)
                         TbxOutputFolder.Text = ""
                         Exit Sub
@@ -210,7 +210,7 @@ Partial Public Class FormM
             Dim SelectedFolderPath As String = FolderBrowserDialog1.SelectedPath
             TbxFolderPath.Text = SelectedFolderPath
             If TbxFolderPath.Text <> "" Then
-                If InStr(1, TbxOutputFolder.Text, TbxFolderPath.Text) > 0 Then
+                If InStr(1, TbxOutputFolder.Text & Path.DirectorySeparatorChar, TbxFolderPath.Text.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar) > 0 Then
                     MsgBox("The Output Folder cannot be within Source Folder!!!", MsgBoxStyle.Critical, MyAppname)
                     TbxOutputFolder.Text = ""
                 End If
@@ -256,7 +256,9 @@ Partial Public Class FormM
             Dim OutputPath As String
             Dim fulllocationname As String
             Dim OriginalPath As String = TbxFolderPath.Text
-            Dim OriginalPathLen As Integer = Len(OriginalPath)
+            ' A trailing separator, as on a drive root such as C:\, is not counted, so each tail
+            ' below starts with its separator.
+            Dim OriginalPathLen As Integer = Len(OriginalPath.TrimEnd(Path.DirectorySeparatorChar))
             OutputPath = TbxOutputFolder.Text
             ' Comparing a String to Nothing is also True for "". Exiting here skips Result = True,
             ' so the function returns False and the grids keep their old data.
@@ -273,7 +275,7 @@ Partial Public Class FormM
                 For Each Item As Object In LBoxSelFiles.Items
                     Dim filepath As String = Item
                     Dim DirectoryName As String = Path.GetDirectoryName(filepath)
-                    OriginalPathLen = Len(DirectoryName)
+                    OriginalPathLen = Len(DirectoryName.TrimEnd(Path.DirectorySeparatorChar))
                     Dim FI As New FileInfo(filepath)
                     count = count + 1
                     Dim dr As DataRow = dt.NewRow()
@@ -383,7 +385,7 @@ Partial Public Class FormM
             Dim OutputFolder As String = FolderBrowserDialog2.SelectedPath
             TbxOutputFolder.Text = OutputFolder
             If TbxFolderPath.Text <> "" Then
-                If InStr(1, TbxOutputFolder.Text, TbxFolderPath.Text) > 0 Then
+                If InStr(1, TbxOutputFolder.Text & Path.DirectorySeparatorChar, TbxFolderPath.Text.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar) > 0 Then
                     MsgBox("The Output Folder cannot be within Source Folder!!!", MsgBoxStyle.Critical, MyAppname)
                     TbxOutputFolder.Text = ""
                 End If
@@ -493,8 +495,9 @@ Partial Public Class FormM
         If Width = 0 Then
             Width = DefaultOpSize
             Height = DefaultOpSize
-            ' The combo is rewritten so it shows the size actually used.
-            CmBxSelectSize.Text = DefaultOpSize
+            ' The combo is rewritten so it shows the size actually used, on the UI thread that
+            ' owns it.
+            Invoke(Sub() CmBxSelectSize.Text = DefaultOpSize)
         End If
 
         Dim SizReturn As Size = New Size(Width, Height)
@@ -619,18 +622,19 @@ Partial Public Class FormM
     End Sub
 
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Try
-            ' Cancellation is requested before the question, so a running job is asked to stop
-            ' even if the user then chooses No. The Try absorbs the exception CancelAsync raises
-            ' when cancellation is not supported.
-            BackgroundWorker1.CancelAsync()
-        Catch ex As Exception
-        End Try
         Dim q As String = MsgBox("Do you want to exit?", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo, "Exit " & MyAppname & "?")
 
-        ' MsgBoxResult.Yes converts to "6". Any other answer keeps the form open.
+        ' MsgBoxResult.Yes converts to "6". Any other answer keeps the form open and a running
+        ' job going.
         If q <> 6 Then
             e.Cancel = True
+        Else
+            Try
+                ' A running job is asked to stop. The Try absorbs the exception CancelAsync raises
+                ' when cancellation is not supported.
+                BackgroundWorker1.CancelAsync()
+            Catch ex As Exception
+            End Try
         End If
 
     End Sub

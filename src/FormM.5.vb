@@ -107,10 +107,10 @@ Partial Public Class FormM
         ' Draw the background.
 
         If TabControl1.SelectedIndex = e.Index Then
-            g.FillRectangle(New SolidBrush(Color.White), e.Bounds)
+            g.FillRectangle(Brushes.White, e.Bounds)
 
         Else
-            g.FillRectangle(New SolidBrush(Color.Transparent), e.Bounds)
+            g.FillRectangle(Brushes.Transparent, e.Bounds)
         End If
         ' Draw the tab header text.
         g.DrawString(tab_text, tc.Font, Brushes.Black, x, y)
@@ -370,6 +370,7 @@ Partial Public Class FormM
             NUDCropY.Enabled = True
             NUDCropWidth.Enabled = True
             NUDCropHeight.Enabled = True
+            EnableDisableControlsCrop()
             RedrawCropPreview()
         Else
             CmBxCropRef.Enabled = False

@@ -15,6 +15,8 @@ Public Class FrmPreview
                 Else
                     Dim image1 As Image
                     image1 = Image.FromFile(LblSaveTo.Text)
+                    ' The previous image is released, and with it the lock on its file.
+                    If PBxPreview.Image IsNot Nothing Then PBxPreview.Image.Dispose()
                     PBxPreview.Image = image1
                     Me.Invalidate()
                 End If

@@ -106,8 +106,9 @@ Module FunctionModule
             WMTextFont = .LblWMTextSample.Font
             WMTextFontColor = .LblWMTextSample.ForeColor
 
-            ' Other text is converted to Integer implicitly, so non-numeric text throws here.
-            If .CmBxSelectSize.Text = "Same Size" Then SelectedSize = DefaultOpSize Else SelectedSize = .CmBxSelectSize.Text
+            ' Other text is converted to Integer implicitly. Text that is not a number, such as
+            ' the empty box that "Custom" leaves, counts as DefaultOpSize, as in GetSize.
+            If .CmBxSelectSize.Text = "Same Size" Or Not IsNumeric(.CmBxSelectSize.Text) Then SelectedSize = DefaultOpSize Else SelectedSize = .CmBxSelectSize.Text
 
             ' A size of zero would make the preview scale factors zero, so 1024 is used instead.
             If SelectedSize = 0 Then SelectedSize = 1024
@@ -225,7 +226,6 @@ Module FunctionModule
                     WMLocYtemp = Math.Round(ModImageSiz.Height * WMLocYtemp / 100, 0)
                 End If
                 WMLocXtemp = Math.Round(ModImageSiz.Width / 2, 0)
-                WMLocYtemp = WMLocY
             Case "Top Right"
                 If WMLocUnittemp = "Pixels" Then
                     WMLocXtemp = CSng(WMLocX * ResizeFactor)
@@ -480,7 +480,9 @@ Module FunctionModule
                                 WMMaxSizTemp = Math.Round(FormM.PBxSamplePreview.Height * WMMaxSiz / 100, 0)
                             End If
                             Dim SizeForWMRatio As New Size(WMMaxSizTemp, WMMaxSizTemp)
-                            WMImg = ResizeImage(WMImg, SizeForWMRatio)
+                            Dim WMFile As Bitmap = WMImg
+                            WMImg = ResizeImage(WMFile, SizeForWMRatio)
+                            WMFile.Dispose()
                             MyG = FormM.PBxSamplePreview.CreateGraphics()
                             MyG.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
                             MyG.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
@@ -514,6 +516,7 @@ Module FunctionModule
                                     MyG.DrawImage(WMImg, StartX, EndY, WMImg.Width, WMImg.Height)
                             End Select
                             MyG.Dispose()
+                            WMImg.Dispose()
                         Finally
                             If Not (NewImg Is Nothing) Then
                                 CType(NewImg, IDisposable).Dispose()
@@ -597,6 +600,7 @@ Module FunctionModule
                                 End If
                             End Try
                             MyG.Dispose()
+                            WMFont.Dispose()
                         Finally
                             If Not (NewImg2 Is Nothing) Then
                                 CType(NewImg2, IDisposable).Dispose()
@@ -702,7 +706,9 @@ Module FunctionModule
                         ' A transparent fill paints nothing, so only the outline stroke is
                         ' visible.
                         .FillPath(Brushes.Transparent, gp)
-                        .DrawPath(New Pen(theFontcolor), gp)
+                        Using OutlinePen As New Pen(theFontcolor)
+                            .DrawPath(OutlinePen, gp)
+                        End Using
                     End Using
                 End Using
             End Using

@@ -40,6 +40,12 @@ Public Class AdvancedTests
                    StartProcess(f)
                    Assert.True(CountPixels(result, AddressOf IsRed, TopLeft) > 100)
                    Assert.Equal(0, CountPixels(result, AddressOf IsRed, BottomRight))
+                   ' A reference typed after the offsets were set keeps them.
+                   f.NUDWMLocY.Value = 100
+                   Type(f.CmBxWMLocRef, "Top Middle")
+                   StartProcess(f)
+                   Assert.Equal(0, CountPixels(result, AddressOf IsRed, New Rectangle(0, 0, 300, 100)))
+                   Assert.True(CountPixels(result, AddressOf IsRed, New Rectangle(75, 100, 150, 100)) > 100)
                    f.CmBxWMLocRef.Text = "Bottom Right"
                    StartProcess(f)
                    Dim filled = CountPixels(result, AddressOf IsRed, BottomRight)
@@ -48,6 +54,12 @@ Public Class AdvancedTests
                    f.ChBxOutline.Checked = True
                    StartProcess(f)
                    Assert.InRange(CountPixels(result, AddressOf IsRed, BottomRight), 1, filled - 1)
+                   f.CmBxWMLocRef.Text = "Top Left"
+                   f.NUDWMLocX.Value = 150
+                   Type(f.CmBxWMLocRef, "Bottom Left")
+                   StartProcess(f)
+                   Assert.True(CountPixels(result, AddressOf IsRed, BottomRight) > 0)
+                   Assert.Equal(0, CountPixels(result, AddressOf IsRed, New Rectangle(0, 0, 150, 200)))
                End Sub)
     End Sub
 
@@ -262,8 +274,8 @@ Public Class AdvancedTests
         Assert.Equal(New Size(5, 10), at("Top Left", "Pixels", 0.5F))
         Assert.Equal({New Size(790, 20), New Size(10, 580), New Size(400, 580), New Size(790, 580), New Size(400, 300), New Size(400, 20), New Size(0, 0)},
                      {"Top Right", "Bottom Left", "Bottom Middle", "Bottom Right", "Center", "Top Middle", "Nowhere"}.Select(Function(r) at(r, "Pixels", 1)))
-        Assert.Equal({New Size(80, 120), New Size(720, 120), New Size(80, 480), New Size(400, 480), New Size(720, 480), New Size(400, 300)},
-                     {"Top Left", "Top Right", "Bottom Left", "Bottom Middle", "Bottom Right", "Center"}.Select(Function(r) at(r, "Percentage", 1)))
+        Assert.Equal({New Size(80, 120), New Size(400, 120), New Size(720, 120), New Size(80, 480), New Size(400, 480), New Size(720, 480), New Size(400, 300)},
+                     {"Top Left", "Top Middle", "Top Right", "Bottom Left", "Bottom Middle", "Bottom Right", "Center"}.Select(Function(r) at(r, "Percentage", 1)))
         Dim crop = Function(ref As String, unit As String)
                        CropLocRef = ref : CropLocUnit = unit
                        Return GetCropLocation(img, 0.5F)

@@ -26,7 +26,10 @@ Public Class ProcessTests
                    Assert.Equal(2, Directory.GetFiles(out, "*", SearchOption.AllDirectories).Length)
                    ' The file list of the run is what the data view shows.
                    Assert.Equal(3, CType(Zipsizer.My.MyProject.Forms.FormViewData.DGVFiles.DataSource, DataTable).Rows.Count)
+                   ' A source that ends in a separator, as a drive root does, gives the same tree.
+                   f.TbxFolderPath.Text = src & Path.DirectorySeparatorChar
                    Assert.Equal({Done(2, "2 Files overwirtten.")}, StartProcess(f))
+                   Assert.Equal(2, Directory.GetFiles(out, "*", SearchOption.AllDirectories).Length)
                End Sub)
     End Sub
 
@@ -57,7 +60,7 @@ Public Class ProcessTests
     End Sub
 
     <Fact>
-    Public Sub SameSizeKeepsDimensionsAndCompressWritesJpegAt75()
+    Public Sub SameSizeKeepsDimensionsCompressWritesJpegAt75AndElseTheChosenFormat()
         Ui.Run(Sub()
                    Dim src = NewFolder(), out = NewFolder()
                    Dim a = MakeImage(Path.Combine(src, "a.png"), 333, 111, Color.Orange)
@@ -75,6 +78,15 @@ Public Class ProcessTests
                    End Using
                    Assert.Equal(New Size(333, 111), SizeOf(Path.Combine(out, "a.jpg")))
                    Assert.Equal(expected.ToArray(), File.ReadAllBytes(Path.Combine(out, "a.jpg")))
+                   ' "Custom" with no number typed resizes to the default size.
+                   f.ChBxCompress.Checked = False
+                   f.CmbxOutputFormat.Text = ".bmp"
+                   f.CmBxSelectSize.SelectedItem = "Custom"
+                   Assert.Equal({Done(1)}, StartProcess(f))
+                   Assert.Equal("1024", f.CmBxSelectSize.Text)
+                   Using img = Image.FromFile(Path.Combine(out, "a.bmp"))
+                       Assert.Equal({New Size(1024, 341), Imaging.ImageFormat.Bmp}, {CObj(img.Size), img.RawFormat})
+                   End Using
                End Sub)
     End Sub
 
@@ -110,6 +122,12 @@ Public Class ProcessTests
                    f.LBoxSelFiles.Items.Add(Path.Combine(src, "a.png"))
                    same = StartProcess(f, Function(w, text) DialogResult.Cancel)
                    Assert.StartsWith("Some of the selected image files are from the Output Folder.", same.Single())
+                   ' A sibling whose name begins with the source's is not inside it.
+                   f.RBtnSFolder.Checked = True
+                   f.ChBxSubFolders.Checked = True
+                   f.TbxOutputFolder.Text = Directory.CreateDirectory(src & "2").FullName
+                   StartProcess(f)
+                   Assert.True(File.Exists(Path.Combine(src & "2", "a.jpg")))
                End Sub)
     End Sub
 
@@ -129,10 +147,13 @@ Public Class ProcessTests
     End Function
 
     <Fact>
-    Public Sub CancelStopsAfterTheCurrentFile()
+    Public Sub CancelStopsAfterTheCurrentFileAndARefusedExitDoesNot()
         Ui.Run(Sub()
                    Dim out As String = Nothing
                    Dim f = OnManyImages(30, out)
+                   Assert.Equal({"Do you want to exit?", Done(30)}, StartProcess(f, duringRun:=Sub() f.Close()))
+                   Assert.True(f.Visible)
+                   Array.ForEach(Directory.GetFiles(out), AddressOf File.Delete)
                    Dim shown = StartProcess(f, duringRun:=Sub() f.BtnCancel.PerformClick())
                    Dim saved = Directory.GetFiles(out).Length
                    Assert.InRange(saved, 1, 29)

@@ -210,6 +210,13 @@ Module Ui
     End Sub
 
     ''' <summary>
+    ''' Types text into a combo box's edit field, as a person does: the item chosen in its list stays.
+    ''' </summary>
+    Sub Type(box As ComboBox, text As String)
+        CType(GetType(ComboBox).GetField("textbox_ctrl", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box), Control).Text = text
+    End Sub
+
+    ''' <summary>
     ''' Answers a file dialog of the program as a person would: types the files' names into it and
     ''' clicks its Open button. Call it before the dialog opens: the dialog then opens in an empty
     ''' folder, since Mono's dialog can hang when Open is clicked while it still makes the
