@@ -19,7 +19,7 @@ Partial Public Class FormM
                 NUDWMSizMax.Value = NUDWMSizMax.Minimum
                 NUDWMTransp.Value = 100
                 TBxWMText.Text = ""
-                CmBxWMExit.Text = ""
+                CmBxWMExif.Text = ""
                 CmBxWMLocRef.Text = "Bottom Right"
                 CmBxWMLocUnit.Text = "Pixels"
                 LblWMPictureFile.Text = ""
@@ -63,7 +63,7 @@ Partial Public Class FormM
     Public Sub WriteTextPreview()
         ' A photo-property watermark differs per photo, so a fixed sample shows only the font.
         ' Nothing is shown until a property is chosen.
-        If RBtnWMExif.Checked = True And Not CmBxWMExit.Text = "" Then
+        If RBtnWMExif.Checked = True And Not CmBxWMExif.Text = "" Then
             LblWMTextSample.Text = "AaBbYyZz"
 
         ElseIf RBtnWMText.Checked = True Then
@@ -429,10 +429,10 @@ Partial Public Class FormM
 
     Private Sub RBtnWMExif_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RBtnWMExif.CheckedChanged
         If RBtnWMExif.Checked = True Then
-            CmBxWMExit.Enabled = True
+            CmBxWMExif.Enabled = True
             BtnFont2.Enabled = True
         Else
-            CmBxWMExit.Enabled = False
+            CmBxWMExif.Enabled = False
             BtnFont2.Enabled = False
         End If
         WriteTextPreview()
@@ -453,7 +453,7 @@ Partial Public Class FormM
 
 #End Region
 #Region "Source"
-    Private Sub ListBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LBoxSelFiles.SelectedIndexChanged
+    Private Sub LBoxSelFiles_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LBoxSelFiles.SelectedIndexChanged
 
     End Sub
 
@@ -655,7 +655,7 @@ Partial Public Class FormM
         WriteTextPreview()
     End Sub
 
-    Private Sub CmBxWMExit_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmBxWMExit.SelectedIndexChanged
+    Private Sub CmBxWMExif_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmBxWMExif.SelectedIndexChanged
         WriteTextPreview()
     End Sub
 

@@ -20,7 +20,7 @@ Partial Class FormM
     Friend WithEvents Label15 As System.Windows.Forms.Label
     Friend WithEvents CmBxWMLocUnit As System.Windows.Forms.ComboBox
     Friend WithEvents CmBxWMLocRef As System.Windows.Forms.ComboBox
-    Friend WithEvents CmBxWMExit As System.Windows.Forms.ComboBox
+    Friend WithEvents CmBxWMExif As System.Windows.Forms.ComboBox
     Friend WithEvents TBxWMText As System.Windows.Forms.TextBox
     Friend WithEvents RBtnWMText As System.Windows.Forms.RadioButton
     Friend WithEvents RBtnWMPicture As System.Windows.Forms.RadioButton

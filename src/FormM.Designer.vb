@@ -95,7 +95,7 @@ Partial Class FormM
         Me.PictureBox5 = New System.Windows.Forms.PictureBox()
         Me.BtnFont2 = New System.Windows.Forms.Button()
         Me.PBxWMSelImage = New System.Windows.Forms.PictureBox()
-        Me.CmBxWMExit = New System.Windows.Forms.ComboBox()
+        Me.CmBxWMExif = New System.Windows.Forms.ComboBox()
         Me.BtnFont = New System.Windows.Forms.Button()
         Me.RBtnWMExif = New System.Windows.Forms.RadioButton()
         Me.LblWMTextSample = New System.Windows.Forms.Label()
@@ -1083,7 +1083,7 @@ Partial Class FormM
         Me.TabPageData.Controls.Add(Me.PictureBox5)
         Me.TabPageData.Controls.Add(Me.BtnFont2)
         Me.TabPageData.Controls.Add(Me.PBxWMSelImage)
-        Me.TabPageData.Controls.Add(Me.CmBxWMExit)
+        Me.TabPageData.Controls.Add(Me.CmBxWMExif)
         Me.TabPageData.Controls.Add(Me.BtnFont)
         Me.TabPageData.Controls.Add(Me.RBtnWMExif)
         Me.TabPageData.Controls.Add(Me.LblWMTextSample)
@@ -1127,15 +1127,15 @@ Partial Class FormM
         Me.PBxWMSelImage.TabIndex = 7
         Me.PBxWMSelImage.TabStop = False
         '
-        'CmBxWMExit
+        'CmBxWMExif
         '
-        Me.CmBxWMExit.Enabled = False
-        Me.CmBxWMExit.FormattingEnabled = True
-        Me.CmBxWMExit.Items.AddRange(New Object() {"Authors", "Camera Make", "Camera Model", "Copyright", "Date Taken", "Date & Time Taken", "Title"})
-        Me.CmBxWMExit.Location = New System.Drawing.Point(119, 31)
-        Me.CmBxWMExit.Name = "CmBxWMExit"
-        Me.CmBxWMExit.Size = New System.Drawing.Size(266, 21)
-        Me.CmBxWMExit.TabIndex = 3
+        Me.CmBxWMExif.Enabled = False
+        Me.CmBxWMExif.FormattingEnabled = True
+        Me.CmBxWMExif.Items.AddRange(New Object() {"Authors", "Camera Make", "Camera Model", "Copyright", "Date Taken", "Date & Time Taken", "Title"})
+        Me.CmBxWMExif.Location = New System.Drawing.Point(119, 31)
+        Me.CmBxWMExif.Name = "CmBxWMExif"
+        Me.CmBxWMExif.Size = New System.Drawing.Size(266, 21)
+        Me.CmBxWMExif.TabIndex = 3
         '
         'BtnFont
         '

@@ -201,7 +201,7 @@ Partial Public Class FormM
         End With
     End Sub
 
-    Private Sub BtnBrowse1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBrowseFolder.Click
+    Private Sub BtnBrowseFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBrowseFolder.Click
         '******************************************************************************************************************
         ' Purpose:      Browse and add Folder to TbxFolderPath (TextBox Folderpath)
         '******************************************************************************************************************
@@ -375,7 +375,7 @@ Partial Public Class FormM
         Return Result
     End Function
 
-    Private Sub BtnBrowse2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBrowseOutput.Click
+    Private Sub BtnBrowseOutput_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBrowseOutput.Click
         '******************************************************************************************************************
         ' Purpose:      Browse and add Folder to TbxOutputFolder (TextBox Output Folder)
         '******************************************************************************************************************
@@ -394,7 +394,7 @@ Partial Public Class FormM
 
     End Sub
 
-    Private Sub BtnView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPreview.Click
+    Private Sub BtnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPreview.Click
         '******************************************************************************************************************
         ' Purpose:      Shows the Base Size and Cropping Locations on the Picture
         '******************************************************************************************************************
@@ -504,7 +504,7 @@ Partial Public Class FormM
         Return SizReturn
     End Function
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CmBxSelectSize.Text = DefaultOpSize
         CmbxOutputFormat.Text = ".jpg"
         ToolStripStatusText1.Text = "Ready"
@@ -559,7 +559,7 @@ Partial Public Class FormM
 
     End Sub
 
-    Private Sub Form1_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Validated
+    Private Sub FormM_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Validated
         TbxOutputFolder.Focus()
     End Sub
 
@@ -621,7 +621,7 @@ Partial Public Class FormM
         Me.Close()
     End Sub
 
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FormM_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim q As String = MsgBox("Do you want to exit?", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo, "Exit " & MyAppname & "?")
 
         ' MsgBoxResult.Yes converts to "6". Any other answer keeps the form open and a running

@@ -618,7 +618,7 @@ Partial Public Class FormM
 
     End Function
 
-    Private Sub BtnCancel_Click_1(sender As Object, e As EventArgs) Handles BtnCancel.Click
+    Private Sub BtnCancel_Click(sender As Object, e As EventArgs) Handles BtnCancel.Click
 
         ' Only requests a stop. The worker sees CancellationPending after its current row.
         BackgroundWorker1.CancelAsync()

@@ -112,7 +112,7 @@ Module FunctionModule
 
             ' A size of zero would make the preview scale factors zero, so 1024 is used instead.
             If SelectedSize = 0 Then SelectedSize = 1024
-            ReqExifInfo = .CmBxWMExit.Text
+            ReqExifInfo = .CmBxWMExif.Text
             RenameAddText = .TbxRenameTxt.Text
             RenameAfter = .NUDRenameBetAft.Value
             RenameChars = .NUDReplChar.Value

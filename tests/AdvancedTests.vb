@@ -101,7 +101,7 @@ Public Class AdvancedTests
                    Dim f = OnWhiteImage(out, New Dictionary(Of Integer, String) From {{271, "Acme"}})
                    MakeImage(Path.Combine(f.TbxFolderPath.Text, "b.jpg"), 300, 200, Color.White)
                    f.RBtnWMExif.Checked = True
-                   f.CmBxWMExit.Text = "Camera Make"
+                   f.CmBxWMExif.Text = "Camera Make"
                    ChooseFont(f, f.BtnFont2)
                    StartProcess(f)
                    Assert.True(CountPixels(Path.Combine(out, "a.jpg"), AddressOf IsRed) > 100)
