@@ -41,7 +41,7 @@ Module FunctionModule
     Public ShowPreview As Boolean
     Public MyAppname As String = "Zipsizer"
     Public DefaultOpSize As Integer = 1024
-    Private DateTime As Object = 306
+    Private Const PropertyTagDateTime As Integer = 306
 
     Public Function CompressJPEGImage(ByVal bmp1 As Bitmap, ByVal tempImgNameWithPath As String) As Boolean
         ' Get image Codec info
@@ -85,7 +85,6 @@ Module FunctionModule
     ''' True.
     ''' </summary>
     Public Function LoadPublicvalues() As Boolean
-        Dim IsSuccess As Boolean = False
         WMLocX = 0
         WMLocY = 0
         WMMaxSiz = 10
@@ -110,8 +109,9 @@ Module FunctionModule
             ' the empty box that "Custom" leaves, counts as DefaultOpSize, as in GetSize.
             If .CmBxSelectSize.Text = "Same Size" Or Not IsNumeric(.CmBxSelectSize.Text) Then SelectedSize = DefaultOpSize Else SelectedSize = .CmBxSelectSize.Text
 
-            ' A size of zero would make the preview scale factors zero, so 1024 is used instead.
-            If SelectedSize = 0 Then SelectedSize = 1024
+            ' A size of zero would make the preview scale factors zero, so DefaultOpSize is used
+            ' instead.
+            If SelectedSize = 0 Then SelectedSize = DefaultOpSize
             ReqExifInfo = .CmBxWMExif.Text
             RenameAddText = .TbxRenameTxt.Text
             RenameAfter = .NUDRenameBetAft.Value
@@ -124,36 +124,35 @@ Module FunctionModule
             CropWidth = .NUDCropWidth.Value
             CropHeight = .NUDCropHeight.Value
         End With
-        IsSuccess = True
-        Return IsSuccess
+        Return True
     End Function
     ''' <summary>
     ''' Lists every metadata item with its bytes decoded as ASCII, minus the last byte, plus the
     ''' byte count. An item with zero length gives a negative count and throws.
     ''' </summary>
     Public Sub DisplayExifData(ByRef NewImg As Image)
-        Dim TempJDL As New DataTable("TempJDL")
-        Dim TempJDC As DataColumn
-        TempJDC = New DataColumn("ID", GetType(System.Int32))
-        TempJDL.Columns.Add(TempJDC)
-        TempJDC = New DataColumn("Name", GetType(System.String))
-        TempJDL.Columns.Add(TempJDC)
-        TempJDC = New DataColumn("Value", GetType(System.Int32))
-        TempJDL.Columns.Add(TempJDC)
+        Dim ExifTable As New DataTable("ExifTable")
+        Dim ExifColumn As DataColumn
+        ExifColumn = New DataColumn("ID", GetType(System.Int32))
+        ExifTable.Columns.Add(ExifColumn)
+        ExifColumn = New DataColumn("Name", GetType(System.String))
+        ExifTable.Columns.Add(ExifColumn)
+        ExifColumn = New DataColumn("Value", GetType(System.Int32))
+        ExifTable.Columns.Add(ExifColumn)
 
-        Dim TempJDR As DataRow
+        Dim ExifRow As DataRow
         Dim TempPropItem As System.Drawing.Imaging.PropertyItem
 
         For Each props In NewImg.PropertyItems
-            TempJDR = TempJDL.NewRow()
-            TempJDR("ID") = props.Id
+            ExifRow = ExifTable.NewRow()
+            ExifRow("ID") = props.Id
             TempPropItem = NewImg.GetPropertyItem(props.Id)
-            TempJDR("Name") = System.Text.Encoding.ASCII.GetString(TempPropItem.Value, 0, TempPropItem.Len - 1)
-            TempJDR("Value") = TempPropItem.Value.Count()
-            TempJDL.Rows.Add(TempJDR)
+            ExifRow("Name") = System.Text.Encoding.ASCII.GetString(TempPropItem.Value, 0, TempPropItem.Len - 1)
+            ExifRow("Value") = TempPropItem.Value.Count()
+            ExifTable.Rows.Add(ExifRow)
         Next
         FormViewData.DGVFiles.DataSource = Nothing
-        FormViewData.DGVFiles.DataSource = TempJDL
+        FormViewData.DGVFiles.DataSource = ExifTable
         ' ShowDialog blocks until the viewer closes, and the form is disposed afterwards.
         FormViewData.ShowDialog()
         FormViewData.Dispose()
@@ -181,9 +180,9 @@ Module FunctionModule
                 Case "Date Taken"
                     ' Takes only the first 10 characters, the date part of the "YYYY:MM:DD
                     ' HH:MM:SS" form. The item must hold at least 10 bytes.
-                    If props.Id = 306 Then GetExifData = System.Text.Encoding.ASCII.GetString(TempPropItem.Value, 0, 10)
+                    If props.Id = PropertyTagDateTime Then GetExifData = System.Text.Encoding.ASCII.GetString(TempPropItem.Value, 0, 10)
                 Case "Date & Time Taken"
-                    If props.Id = 306 Then GetExifData = System.Text.Encoding.ASCII.GetString(TempPropItem.Value, 0, TempPropItem.Len - 1)
+                    If props.Id = PropertyTagDateTime Then GetExifData = System.Text.Encoding.ASCII.GetString(TempPropItem.Value, 0, TempPropItem.Len - 1)
                 Case "Dimension"
                     GetExifData = NewImg.Width & "x" & NewImg.Height
                 Case "Title"
@@ -199,103 +198,74 @@ Module FunctionModule
     Public Function GetWMLocation(ByRef ModImageSiz As Size, ByVal ResizeFactor As Single) As Size
         Dim WMLocXtemp As Integer = 0
         Dim WMLocYtemp As Integer = 0
-        Dim WMLocUnittemp As String
-        Dim ImageWidth As Integer = ModImageSiz.Width
-        Dim ImageHeight As Integer = ModImageSiz.Height
-        WMLocUnittemp = WMLocUnit
         Select Case WMLocRef
             Case "Top Left"
-                If WMLocUnittemp = "Pixels" Then
-                    WMLocXtemp = CSng(WMLocX * ResizeFactor)
-                    WMLocYtemp = CSng(WMLocY * ResizeFactor)
+                If WMLocUnit = "Pixels" Then
+                    WMLocXtemp = WMLocX * ResizeFactor
+                    WMLocYtemp = WMLocY * ResizeFactor
                 Else  'percentage & mm
-                    WMLocXtemp = WMLocX
-                    WMLocYtemp = WMLocY
                     ' For example, 5 percent of an 800 px width gives 40.
-                    WMLocXtemp = Math.Round(ModImageSiz.Width * WMLocXtemp / 100, 0)
-                    WMLocYtemp = Math.Round(ModImageSiz.Height * WMLocYtemp / 100, 0)
+                    WMLocXtemp = Math.Round(ModImageSiz.Width * WMLocX / 100, 0)
+                    WMLocYtemp = Math.Round(ModImageSiz.Height * WMLocY / 100, 0)
                 End If
             Case "Top Middle"
-                If WMLocUnittemp = "Pixels" Then
-                    WMLocXtemp = Math.Round(ModImageSiz.Width / 2, 0)
-                    WMLocYtemp = CSng(WMLocY * ResizeFactor)
+                If WMLocUnit = "Pixels" Then
+                    WMLocYtemp = WMLocY * ResizeFactor
                 Else  'percentage & mm
-                    WMLocXtemp = WMLocX
-                    WMLocYtemp = WMLocY
-                    WMLocXtemp = Math.Round(ModImageSiz.Width / 2, 0)
-                    WMLocYtemp = Math.Round(ModImageSiz.Height * WMLocYtemp / 100, 0)
+                    WMLocYtemp = Math.Round(ModImageSiz.Height * WMLocY / 100, 0)
                 End If
                 WMLocXtemp = Math.Round(ModImageSiz.Width / 2, 0)
             Case "Top Right"
-                If WMLocUnittemp = "Pixels" Then
-                    WMLocXtemp = CSng(WMLocX * ResizeFactor)
-                    WMLocYtemp = CSng(WMLocY * ResizeFactor)
+                If WMLocUnit = "Pixels" Then
+                    WMLocXtemp = WMLocX * ResizeFactor
+                    WMLocYtemp = WMLocY * ResizeFactor
                     ' Right-hand anchors are measured from the right edge. For example, an 800 px
                     ' width with a 40 px offset gives X = 760.
                     WMLocXtemp = ModImageSiz.Width - WMLocXtemp
                 Else  'percentage & mm
-                    WMLocXtemp = WMLocX
-                    WMLocYtemp = WMLocY
-                    WMLocXtemp = Math.Round(ModImageSiz.Width * WMLocXtemp / 100, 0)
+                    WMLocXtemp = Math.Round(ModImageSiz.Width * WMLocX / 100, 0)
                     WMLocXtemp = ModImageSiz.Width - WMLocXtemp
-                    WMLocYtemp = Math.Round(ModImageSiz.Height * WMLocYtemp / 100, 0)
+                    WMLocYtemp = Math.Round(ModImageSiz.Height * WMLocY / 100, 0)
                 End If
             Case "Bottom Left"
-                If WMLocUnittemp = "Pixels" Then
-                    WMLocXtemp = CSng(WMLocX * ResizeFactor)
-                    WMLocYtemp = CSng(WMLocY * ResizeFactor)
+                If WMLocUnit = "Pixels" Then
+                    WMLocXtemp = WMLocX * ResizeFactor
+                    WMLocYtemp = WMLocY * ResizeFactor
                     WMLocYtemp = ModImageSiz.Height - WMLocYtemp
                 Else  'percentage & mm
-                    WMLocXtemp = WMLocX
-                    WMLocYtemp = WMLocY
-                    WMLocXtemp = Math.Round(ModImageSiz.Width * WMLocXtemp / 100, 0)
-                    WMLocYtemp = Math.Round(ModImageSiz.Height * WMLocYtemp / 100, 0)
+                    WMLocXtemp = Math.Round(ModImageSiz.Width * WMLocX / 100, 0)
+                    WMLocYtemp = Math.Round(ModImageSiz.Height * WMLocY / 100, 0)
                     WMLocYtemp = ModImageSiz.Height - WMLocYtemp
                 End If
             Case "Bottom Middle"
-                If WMLocUnittemp = "Pixels" Then
-                    WMLocXtemp = WMLocX
-                    WMLocYtemp = CSng(WMLocY * ResizeFactor)
+                If WMLocUnit = "Pixels" Then
+                    WMLocYtemp = WMLocY * ResizeFactor
                     WMLocXtemp = Math.Round(ModImageSiz.Width / 2, 0)
                     WMLocYtemp = ModImageSiz.Height - WMLocYtemp
                 Else  'percentage & mm
-                    WMLocXtemp = WMLocX
-                    WMLocYtemp = WMLocY
                     WMLocXtemp = Math.Round(ModImageSiz.Width / 2, 0)
-                    WMLocYtemp = Math.Round(ModImageSiz.Height * WMLocYtemp / 100, 0)
+                    WMLocYtemp = Math.Round(ModImageSiz.Height * WMLocY / 100, 0)
                     WMLocYtemp = ModImageSiz.Height - WMLocYtemp
                 End If
             Case "Bottom Right"
-                If WMLocUnittemp = "Pixels" Then
-                    WMLocXtemp = CSng(WMLocX * ResizeFactor)
-                    WMLocYtemp = CSng(WMLocY * ResizeFactor)
+                If WMLocUnit = "Pixels" Then
+                    WMLocXtemp = WMLocX * ResizeFactor
+                    WMLocYtemp = WMLocY * ResizeFactor
                     WMLocXtemp = ModImageSiz.Width - WMLocXtemp
                     WMLocYtemp = ModImageSiz.Height - WMLocYtemp
                 Else  'percentage & mm
-                    WMLocXtemp = WMLocX
-                    WMLocYtemp = WMLocY
-                    WMLocXtemp = Math.Round(ModImageSiz.Width * WMLocXtemp / 100, 0)
+                    WMLocXtemp = Math.Round(ModImageSiz.Width * WMLocX / 100, 0)
                     WMLocXtemp = ModImageSiz.Width - WMLocXtemp
-                    WMLocYtemp = Math.Round(ModImageSiz.Height * WMLocYtemp / 100, 0)
+                    WMLocYtemp = Math.Round(ModImageSiz.Height * WMLocY / 100, 0)
                     WMLocYtemp = ModImageSiz.Height - WMLocYtemp
                 End If
             ' Center always uses half of each dimension and ignores both offsets.
             Case "Center"
-                If WMLocUnittemp = "Pixels" Then
-                    WMLocXtemp = WMLocX
-                    WMLocYtemp = CSng(WMLocY * ResizeFactor)
-                    WMLocXtemp = Math.Round(ModImageSiz.Width / 2, 0)
-                    WMLocYtemp = Math.Round(ModImageSiz.Height / 2, 0)
-                Else  'percentage & mm
-                    WMLocXtemp = WMLocX
-                    WMLocYtemp = WMLocY
-                    WMLocXtemp = Math.Round(ModImageSiz.Width / 2, 0)
-                    WMLocYtemp = Math.Round(ModImageSiz.Height / 2, 0)
-                End If
+                WMLocXtemp = Math.Round(ModImageSiz.Width / 2, 0)
+                WMLocYtemp = Math.Round(ModImageSiz.Height / 2, 0)
         End Select
 
-        Dim NewSiz As New Size(WMLocXtemp, WMLocYtemp)
-        Return NewSiz
+        Return New Size(WMLocXtemp, WMLocYtemp)
     End Function
     ''' <summary>
     ''' Same rules as GetWMLocation, but with no middle anchors. An unrecognized reference gives
@@ -304,78 +274,61 @@ Module FunctionModule
     Public Function GetCropLocation(ByRef ModImageSiz As Size, ByVal ResizeFactor As Single) As Size
         Dim CropLocXtemp As Integer = 0
         Dim CropLocYtemp As Integer = 0
-        Dim CropLocUnittemp As String
-        Dim ImageWidth As Integer = ModImageSiz.Width
-        Dim ImageHeight As Integer = ModImageSiz.Height
-        CropLocUnittemp = CropLocUnit
         Select Case CropLocRef
             Case "Top Left"
-                If CropLocUnittemp = "Pixels" Then
-                    CropLocXtemp = CSng(CropLocX * ResizeFactor)
-                    CropLocYtemp = CSng(CropLocY * ResizeFactor)
+                If CropLocUnit = "Pixels" Then
+                    CropLocXtemp = CropLocX * ResizeFactor
+                    CropLocYtemp = CropLocY * ResizeFactor
                 Else  'percentage & mm
-                    CropLocXtemp = CropLocX
-                    CropLocYtemp = CropLocY
-                    CropLocXtemp = Math.Round(ModImageSiz.Width * CropLocXtemp / 100, 0)
-                    CropLocYtemp = Math.Round(ModImageSiz.Height * CropLocYtemp / 100, 0)
+                    CropLocXtemp = Math.Round(ModImageSiz.Width * CropLocX / 100, 0)
+                    CropLocYtemp = Math.Round(ModImageSiz.Height * CropLocY / 100, 0)
                 End If
             Case "Top Right"
-                If CropLocUnittemp = "Pixels" Then
-                    CropLocXtemp = CSng(CropLocX * ResizeFactor)
-                    CropLocYtemp = CSng(CropLocY * ResizeFactor)
+                If CropLocUnit = "Pixels" Then
+                    CropLocXtemp = CropLocX * ResizeFactor
+                    CropLocYtemp = CropLocY * ResizeFactor
                     CropLocXtemp = ModImageSiz.Width - CropLocXtemp
                 Else  'percentage & mm
-                    CropLocXtemp = CropLocX
-                    CropLocYtemp = CropLocY
-                    CropLocXtemp = Math.Round(ModImageSiz.Width * CropLocXtemp / 100, 0)
+                    CropLocXtemp = Math.Round(ModImageSiz.Width * CropLocX / 100, 0)
                     CropLocXtemp = ModImageSiz.Width - CropLocXtemp
-                    CropLocYtemp = Math.Round(ModImageSiz.Height * CropLocYtemp / 100, 0)
+                    CropLocYtemp = Math.Round(ModImageSiz.Height * CropLocY / 100, 0)
                 End If
             Case "Center"
                 ' Pixel mode Center ignores the offsets and uses the midpoint.
-                If CropLocUnittemp = "Pixels" Then
-                    CropLocXtemp = CSng(CropLocX * ResizeFactor)
-                    CropLocYtemp = CSng(CropLocY * ResizeFactor)
+                If CropLocUnit = "Pixels" Then
                     CropLocXtemp = Math.Round(ModImageSiz.Width / 2)
                     CropLocYtemp = Math.Round(ModImageSiz.Height / 2)
                 Else  'percentage & mm
-                    CropLocXtemp = CropLocX
-                    CropLocYtemp = CropLocY
                     ' In percent mode, Center moves up and left from the midpoint. For example, an
                     ' 800 px width with 10 percent gives 400 - 80 = 320.
-                    CropLocXtemp = Math.Round((ModImageSiz.Width / 2) - Math.Round(ModImageSiz.Width * CropLocXtemp / 100, 0))
-                    CropLocYtemp = Math.Round((ModImageSiz.Height / 2) - Math.Round(ModImageSiz.Height * CropLocYtemp / 100, 0))
+                    CropLocXtemp = Math.Round((ModImageSiz.Width / 2) - Math.Round(ModImageSiz.Width * CropLocX / 100, 0))
+                    CropLocYtemp = Math.Round((ModImageSiz.Height / 2) - Math.Round(ModImageSiz.Height * CropLocY / 100, 0))
                 End If
             Case "Bottom Left"
-                If CropLocUnittemp = "Pixels" Then
-                    CropLocXtemp = CSng(CropLocX * ResizeFactor)
-                    CropLocYtemp = CSng(CropLocY * ResizeFactor)
+                If CropLocUnit = "Pixels" Then
+                    CropLocXtemp = CropLocX * ResizeFactor
+                    CropLocYtemp = CropLocY * ResizeFactor
                     CropLocYtemp = ModImageSiz.Height - CropLocYtemp
                 Else  'percentage & mm
-                    CropLocXtemp = CropLocX
-                    CropLocYtemp = CropLocY
-                    CropLocXtemp = Math.Round(ModImageSiz.Width * CropLocXtemp / 100, 0)
-                    CropLocYtemp = Math.Round(ModImageSiz.Height * CropLocYtemp / 100, 0)
+                    CropLocXtemp = Math.Round(ModImageSiz.Width * CropLocX / 100, 0)
+                    CropLocYtemp = Math.Round(ModImageSiz.Height * CropLocY / 100, 0)
                     CropLocYtemp = ModImageSiz.Height - CropLocYtemp
                 End If
             Case "Bottom Right"
-                If CropLocUnittemp = "Pixels" Then
-                    CropLocXtemp = CSng(CropLocX * ResizeFactor)
-                    CropLocYtemp = CSng(CropLocY * ResizeFactor)
+                If CropLocUnit = "Pixels" Then
+                    CropLocXtemp = CropLocX * ResizeFactor
+                    CropLocYtemp = CropLocY * ResizeFactor
                     CropLocXtemp = ModImageSiz.Width - CropLocXtemp
                     CropLocYtemp = ModImageSiz.Height - CropLocYtemp
                 Else  'percentage & mm
-                    CropLocXtemp = CropLocX
-                    CropLocYtemp = CropLocY
-                    CropLocXtemp = Math.Round(ModImageSiz.Width * CropLocXtemp / 100, 0)
+                    CropLocXtemp = Math.Round(ModImageSiz.Width * CropLocX / 100, 0)
                     CropLocXtemp = ModImageSiz.Width - CropLocXtemp
-                    CropLocYtemp = Math.Round(ModImageSiz.Height * CropLocYtemp / 100, 0)
+                    CropLocYtemp = Math.Round(ModImageSiz.Height * CropLocY / 100, 0)
                     CropLocYtemp = ModImageSiz.Height - CropLocYtemp
                 End If
         End Select
 
-        Dim NewSiz As New Size(CropLocXtemp, CropLocYtemp)
-        Return NewSiz
+        Return New Size(CropLocXtemp, CropLocYtemp)
     End Function
 
     ''' <summary>
@@ -519,7 +472,7 @@ Module FunctionModule
                             WMImg.Dispose()
                         Finally
                             If Not (NewImg Is Nothing) Then
-                                CType(NewImg, IDisposable).Dispose()
+                                NewImg.Dispose()
                             End If
                         End Try
                     End If
@@ -534,7 +487,6 @@ Module FunctionModule
                             Dim WMLocTemp As Size = GetWMLocation(FormM.PBxSamplePreview.Size, FormM.PBxSamplePreview.Width / SelectedSize)
                             StartX = WMLocTemp.Width
                             StartY = WMLocTemp.Height
-                            Dim FontSiz As Integer = WMMaxSiz
                             Dim MyG As Graphics = FormM.PBxSamplePreview.CreateGraphics()
                             MyG.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
                             MyG.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
@@ -596,14 +548,14 @@ Module FunctionModule
                                 End If
                             Finally
                                 If Not (WMbrush Is Nothing) Then
-                                    CType(WMbrush, IDisposable).Dispose()
+                                    WMbrush.Dispose()
                                 End If
                             End Try
                             MyG.Dispose()
                             WMFont.Dispose()
                         Finally
                             If Not (NewImg2 Is Nothing) Then
-                                CType(NewImg2, IDisposable).Dispose()
+                                NewImg2.Dispose()
                             End If
                         End Try
                     End If
@@ -660,7 +612,7 @@ Module FunctionModule
                         End Select
                     Finally
                         If Not (MyPen Is Nothing) Then
-                            CType(MyPen, IDisposable).Dispose()
+                            MyPen.Dispose()
                         End If
                     End Try
                     .Dispose()
