@@ -12,7 +12,7 @@ Partial Public Class FormM
 
         CheckForIllegalCrossThreadCalls = False
 
-        Dim Stim As DateTime = Now
+        Dim StartTime As DateTime = Now
 
         ActualSpeed = 0
         EstimatedSec = 0
@@ -75,14 +75,14 @@ Partial Public Class FormM
                             ' are enabled. Otherwise the image is only resized.
                             If ChBxCropImage.Checked = True And Freeversion = False Then
 
-                                Dim SizeMax As Size = New Size(GetCropSize(ImgFile.Size, 1.0F))
-                                Dim LocH As Size = New Size(GetCropLocation(ImgFile.Size, 1.0F))
+                                Dim SizeMax As Size = GetCropSize(ImgFile.Size, 1.0F)
+                                Dim CropLoc As Size = GetCropLocation(ImgFile.Size, 1.0F)
 
-                                Bmp = CropImage(ImgFile, SizeMax, LocH, CropLocRef, True)
+                                Bmp = CropImage(ImgFile, SizeMax, CropLoc, CropLocRef, True)
 
                             Else
 
-                                Dim objSize As New System.Drawing.Size(GetSize())
+                                Dim objSize As Size = GetSize()
 
                                 ' A 1x1 size from GetSize means keep the original size. Bmp is
                                 ' then the same object as ImgFile, so watermarks are drawn onto
@@ -104,29 +104,29 @@ Partial Public Class FormM
 
                                     If LblWMPictureFile.Text <> "" Then
 
-                                        Dim imfile As Bitmap = New Bitmap(LblWMPictureFile.Text)
+                                        Dim WMImg As Bitmap = New Bitmap(LblWMPictureFile.Text)
 
                                         ' The anchor point comes back packed in a Size: Width is x
                                         ' and Height is y. Middle cases subtract half the stamp
                                         ' width, Right the full width, Bottom the height. Example:
                                         ' anchor x 800 and a 200 wide stamp at Top Middle draws
                                         ' from x 700.
-                                        Dim LocX As Size = GetWMLocation(Bmp.Size, 1.0F)
+                                        Dim WMLoc As Size = GetWMLocation(Bmp.Size, 1.0F)
 
-                                        Dim New_Siz As Integer
+                                        Dim WMMaxSizTemp As Integer
                                         If WMSizUnit = "Pixels" Then
-                                            New_Siz = WMMaxSiz
+                                            WMMaxSizTemp = WMMaxSiz
 
                                         Else
                                             ' Percent mode: a 1200 px tall image with WMMaxSiz 10
                                             ' gives a 120 x 120 box for the stamp.
-                                            New_Siz = Math.Round(Bmp.Height * WMMaxSiz / 100, 0)  'as a percent of bmp height
+                                            WMMaxSizTemp = Math.Round(Bmp.Height * WMMaxSiz / 100, 0)  'as a percent of bmp height
                                         End If
 
-                                        Dim sz As Size = New Size(New_Siz, New_Siz)
+                                        Dim SizeForWMRatio As Size = New Size(WMMaxSizTemp, WMMaxSizTemp)
 
-                                        Dim WMFile As Bitmap = imfile
-                                        imfile = ResizeImage(WMFile, sz, True)
+                                        Dim WMFile As Bitmap = WMImg
+                                        WMImg = ResizeImage(WMFile, SizeForWMRatio, True)
                                         WMFile.Dispose()
 
                                         Dim gfxRef As Graphics = Graphics.FromImage(image:=Bmp)
@@ -138,39 +138,39 @@ Partial Public Class FormM
                                         Select Case WMLocRef
 
                                             Case "Top Left"
-                                                gfxRef.DrawImage(imfile, LocX.Width, LocX.Height, imfile.Width, imfile.Height)
+                                                gfxRef.DrawImage(WMImg, WMLoc.Width, WMLoc.Height, WMImg.Width, WMImg.Height)
 
                                             Case "Top Middle"
-                                                Dim x1 As Single = LocX.Width - (imfile.Width / 2)
-                                                gfxRef.DrawImage(imfile, x1, LocX.Height, imfile.Width, imfile.Height)
+                                                Dim StartX As Single = WMLoc.Width - (WMImg.Width / 2)
+                                                gfxRef.DrawImage(WMImg, StartX, WMLoc.Height, WMImg.Width, WMImg.Height)
 
                                             Case "Top Right"
 
-                                                gfxRef.DrawImage(imfile, LocX.Width - imfile.Width, LocX.Height, imfile.Width, imfile.Height)
+                                                gfxRef.DrawImage(WMImg, WMLoc.Width - WMImg.Width, WMLoc.Height, WMImg.Width, WMImg.Height)
 
                                             Case "Bottom Left"
-                                                Dim x2 As Single = LocX.Height - imfile.Height
-                                                gfxRef.DrawImage(imfile, LocX.Width, x2, imfile.Width, imfile.Height)
+                                                Dim StartY As Single = WMLoc.Height - WMImg.Height
+                                                gfxRef.DrawImage(WMImg, WMLoc.Width, StartY, WMImg.Width, WMImg.Height)
 
                                             Case "Bottom Middle"
-                                                Dim x1 As Single = LocX.Width - (imfile.Width / 2)
-                                                Dim x2 As Single = LocX.Height - imfile.Height
-                                                gfxRef.DrawImage(imfile, x1, x2, imfile.Width, imfile.Height)
+                                                Dim StartX As Single = WMLoc.Width - (WMImg.Width / 2)
+                                                Dim StartY As Single = WMLoc.Height - WMImg.Height
+                                                gfxRef.DrawImage(WMImg, StartX, StartY, WMImg.Width, WMImg.Height)
 
                                             Case "Bottom Right"
-                                                Dim x1 As Single = LocX.Width - imfile.Width
-                                                Dim x2 As Single = LocX.Height - imfile.Height
-                                                gfxRef.DrawImage(imfile, x1, x2, imfile.Width, imfile.Height)
+                                                Dim StartX As Single = WMLoc.Width - WMImg.Width
+                                                Dim StartY As Single = WMLoc.Height - WMImg.Height
+                                                gfxRef.DrawImage(WMImg, StartX, StartY, WMImg.Width, WMImg.Height)
 
                                             Case "Center"
-                                                Dim x1 As Single = LocX.Width - (imfile.Width / 2)
-                                                Dim x2 As Single = LocX.Height - (imfile.Height / 2)
+                                                Dim StartX As Single = WMLoc.Width - (WMImg.Width / 2)
+                                                Dim StartY As Single = WMLoc.Height - (WMImg.Height / 2)
 
-                                                gfxRef.DrawImage(imfile, x1, x2, imfile.Width, imfile.Height)
+                                                gfxRef.DrawImage(WMImg, StartX, StartY, WMImg.Width, WMImg.Height)
 
                                         End Select
                                         gfxRef.Dispose()
-                                        imfile.Dispose()
+                                        WMImg.Dispose()
 
                                     End If
 
@@ -187,9 +187,7 @@ Partial Public Class FormM
 
                                     If WMText <> "" Then
 
-                                        Dim LocX As Size = GetWMLocation(Bmp.Size, 1.0F)
-
-                                        Dim siz As Integer = WMMaxSiz
+                                        Dim WMLoc As Size = GetWMLocation(Bmp.Size, 1.0F)
 
                                         Dim gfxRef As Graphics = Graphics.FromImage(image:=Bmp)
 
@@ -197,12 +195,12 @@ Partial Public Class FormM
                                         gfxRef.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality
                                         gfxRef.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
                                         gfxRef.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
-                                        Dim b As Brush
+                                        Dim WMbrush As Brush
                                         ' Both coordinates start at the anchor. The position Select
                                         ' below moves only the ones that depend on the text size.
-                                        Dim x1 As Single = LocX.Width, x2 As Single = LocX.Height
+                                        Dim StartX As Single = WMLoc.Width, StartY As Single = WMLoc.Height
 
-                                        b = GetBrushForText()
+                                        WMbrush = GetBrushForText()
 
                                         Try
 
@@ -210,36 +208,36 @@ Partial Public Class FormM
                                                 Select Case WMLocRef
 
                                                     Case "Top Left"
-                                                        x1 = LocX.Width
-                                                        x2 = LocX.Height
+                                                        StartX = WMLoc.Width
+                                                        StartY = WMLoc.Height
 
 
                                                     Case "Top Middle"
-                                                        x1 = LocX.Width - (gfxRef.MeasureString(WMText, WMTextFont).Width / 2)
+                                                        StartX = WMLoc.Width - (gfxRef.MeasureString(WMText, WMTextFont).Width / 2)
 
                                                     Case "Top Right"
-                                                        x1 = LocX.Width - gfxRef.MeasureString(WMText, WMTextFont).Width
+                                                        StartX = WMLoc.Width - gfxRef.MeasureString(WMText, WMTextFont).Width
 
                                                     Case "Bottom Left"
-                                                        x2 = LocX.Height - gfxRef.MeasureString(WMText, WMTextFont).Height
+                                                        StartY = WMLoc.Height - gfxRef.MeasureString(WMText, WMTextFont).Height
 
                                                     Case "Bottom Middle"
-                                                        x1 = LocX.Width - (gfxRef.MeasureString(WMText, WMTextFont).Width / 2)
-                                                        x2 = LocX.Height - gfxRef.MeasureString(WMText, WMTextFont).Height
+                                                        StartX = WMLoc.Width - (gfxRef.MeasureString(WMText, WMTextFont).Width / 2)
+                                                        StartY = WMLoc.Height - gfxRef.MeasureString(WMText, WMTextFont).Height
 
                                                     Case "Bottom Right"
-                                                        x1 = LocX.Width - gfxRef.MeasureString(WMText, WMTextFont).Width
-                                                        x2 = LocX.Height - gfxRef.MeasureString(WMText, WMTextFont).Height
+                                                        StartX = WMLoc.Width - gfxRef.MeasureString(WMText, WMTextFont).Width
+                                                        StartY = WMLoc.Height - gfxRef.MeasureString(WMText, WMTextFont).Height
 
                                                     Case "Center"
-                                                        x1 = LocX.Width - (gfxRef.MeasureString(WMText, WMTextFont).Width / 2)
-                                                        x2 = LocX.Height - (gfxRef.MeasureString(WMText, WMTextFont).Height / 2)
+                                                        StartX = WMLoc.Width - (gfxRef.MeasureString(WMText, WMTextFont).Width / 2)
+                                                        StartY = WMLoc.Height - (gfxRef.MeasureString(WMText, WMTextFont).Height / 2)
 
                                                 End Select
 
                                                 ' The outline path gets the colour, not the brush.
                                                 ' The brush is still disposed in Finally.
-                                                DrawStringOutline(gfxRef, WMText, WMTextFont, WMTextFontColor, False, x1, x2)
+                                                DrawStringOutline(gfxRef, WMText, WMTextFont, WMTextFontColor, False, StartX, StartY)
 
 
                                             Else
@@ -247,38 +245,38 @@ Partial Public Class FormM
                                                 Select Case WMLocRef
 
                                                     Case "Top Left"
-                                                        x1 = LocX.Width
-                                                        x2 = LocX.Height
+                                                        StartX = WMLoc.Width
+                                                        StartY = WMLoc.Height
 
                                                     Case "Top Middle"
-                                                        x1 = LocX.Width - (gfxRef.MeasureString(WMText, WMTextFont).Width / 2)
+                                                        StartX = WMLoc.Width - (gfxRef.MeasureString(WMText, WMTextFont).Width / 2)
 
                                                     Case "Top Right"
-                                                        x1 = LocX.Width - gfxRef.MeasureString(WMText, WMTextFont).Width
+                                                        StartX = WMLoc.Width - gfxRef.MeasureString(WMText, WMTextFont).Width
 
                                                     Case "Bottom Left"
-                                                        x2 = LocX.Height - gfxRef.MeasureString(WMText, WMTextFont).Height
+                                                        StartY = WMLoc.Height - gfxRef.MeasureString(WMText, WMTextFont).Height
 
                                                     Case "Bottom Middle"
-                                                        x1 = LocX.Width - (gfxRef.MeasureString(WMText, WMTextFont).Width / 2)
-                                                        x2 = LocX.Height - gfxRef.MeasureString(WMText, WMTextFont).Height
+                                                        StartX = WMLoc.Width - (gfxRef.MeasureString(WMText, WMTextFont).Width / 2)
+                                                        StartY = WMLoc.Height - gfxRef.MeasureString(WMText, WMTextFont).Height
 
                                                     Case "Bottom Right"
-                                                        x1 = LocX.Width - gfxRef.MeasureString(WMText, WMTextFont).Width
-                                                        x2 = LocX.Height - gfxRef.MeasureString(WMText, WMTextFont).Height
+                                                        StartX = WMLoc.Width - gfxRef.MeasureString(WMText, WMTextFont).Width
+                                                        StartY = WMLoc.Height - gfxRef.MeasureString(WMText, WMTextFont).Height
 
                                                     Case "Center"
-                                                        x1 = LocX.Width - (gfxRef.MeasureString(WMText, WMTextFont).Width / 2)
-                                                        x2 = LocX.Height - (gfxRef.MeasureString(WMText, WMTextFont).Height / 2)
+                                                        StartX = WMLoc.Width - (gfxRef.MeasureString(WMText, WMTextFont).Width / 2)
+                                                        StartY = WMLoc.Height - (gfxRef.MeasureString(WMText, WMTextFont).Height / 2)
 
                                                 End Select
 
-                                                gfxRef.DrawString(WMText, WMTextFont, b, x1, x2)
+                                                gfxRef.DrawString(WMText, WMTextFont, WMbrush, StartX, StartY)
 
                                             End If
                                         Finally
-                                            If b IsNot Nothing Then
-                                                b.Dispose()
+                                            If WMbrush IsNot Nothing Then
+                                                WMbrush.Dispose()
                                             End If
                                         End Try
                                         gfxRef.Dispose()
@@ -292,7 +290,6 @@ Partial Public Class FormM
                             Dim ImageLoc As String
                             ImageLoc = MyFile.Cells("New_Location").Value
 
-                            ImageExt = MyFile.Cells("Extension").Value
                             Dim ImageName As String = MyFile.Cells("FileName").Value
                             ' InStrRev gives the 1-based start of the file name at the end of the
                             ' output path, or 0 if the name is absent. All rename arithmetic below
@@ -304,9 +301,7 @@ Partial Public Class FormM
                             ' The "same format" case appends that cell with no separator, so it is
                             ' expected to carry its leading dot: "C:\out\cat.jpg" less ".jpg" (4)
                             ' is "C:\out\cat".
-                            Dim tempLoc As String = Microsoft.VisualBasic.Left(ImageLoc, Len(ImageLoc) - LenExt)
-
-                            ImageLoc = tempLoc
+                            ImageLoc = Microsoft.VisualBasic.Left(ImageLoc, Len(ImageLoc) - LenExt)
 
                             If Freeversion = False Then
 
@@ -369,9 +364,6 @@ Partial Public Class FormM
 
                             End If
 
-                            Dim FileExt As String
-
-                            FileExt = "jpg"
                             ' Without compression the image is saved in the format of the chosen
                             ' extension, and "same format" keeps the source's.
                             Dim SaveFormat As Imaging.ImageFormat = ImgFile.RawFormat
@@ -430,7 +422,7 @@ Partial Public Class FormM
                                 ' Example: 3 files in 6 s with tot 50 gives 47 * (6 / 3) = 94 s,
                                 ' shown as "00:01:34".
                                 If Processed = 3 Then
-                                    ActualSpeed = DateDiff(DateInterval.Second, Stim, Now)
+                                    ActualSpeed = DateDiff(DateInterval.Second, StartTime, Now)
 
                                     EstimatedSec = (tot - Processed) * (ActualSpeed / Processed)
                                     BalanceDura = GetTime(EstimatedSec)
@@ -439,7 +431,7 @@ Partial Public Class FormM
                                     ' True only when Processed is a multiple of 10.
                                     If (Processed / 10) = Math.Round(Processed / 10) Then
 
-                                        ActualSpeed = DateDiff(DateInterval.Second, Stim, Now)
+                                        ActualSpeed = DateDiff(DateInterval.Second, StartTime, Now)
                                         EstimatedSec = (tot - Processed) * (ActualSpeed / Processed)
                                         BalanceDura = GetTime(EstimatedSec)
 
@@ -460,7 +452,7 @@ Partial Public Class FormM
                             ' The percent is converted to Integer, e.g. 7 of 40 gives 17.5,
                             ' rounded to 18. tot must be nonzero. The user state is the output
                             ' path shown by ProgressChanged.
-                            BackgroundWorker1.ReportProgress(Processed * 100 / tot, Format(ImageLoc))
+                            BackgroundWorker1.ReportProgress(Processed * 100 / tot, ImageLoc)
 
                             Bmp.Dispose()
 
@@ -489,20 +481,16 @@ Partial Public Class FormM
     ''' </summary>
     Public Function GetTime(ByRef estimatedSec As Integer) As String
 
-        Dim TempStr As String
-
         Dim OutHour_Str As String
 
         Dim OutHour As Integer = Math.Floor(estimatedSec / 3600)
 
         Dim OutMin As Integer = Math.Floor((estimatedSec - (OutHour * 3600)) / 60)
 
-        Dim OutSec As Integer = Math.Floor(Convert.ToDecimal((estimatedSec - (OutHour * 3600)) - (OutMin * 60)))
+        Dim OutSec As Integer = (estimatedSec - (OutHour * 3600)) - (OutMin * 60)
 
         Dim OutMin_Str As String
         Dim OutSec_Str As String
-
-        TempStr = ""
 
         If OutHour < 10 Then
             OutHour_Str = "0" & OutHour.ToString
@@ -522,9 +510,7 @@ Partial Public Class FormM
             OutSec_Str = OutSec.ToString
         End If
 
-        TempStr = OutHour_Str & ":" & OutMin_Str & ":" & OutSec_Str
-
-        GetTime = TempStr
+        Return OutHour_Str & ":" & OutMin_Str & ":" & OutSec_Str
 
     End Function
 
@@ -570,7 +556,7 @@ Partial Public Class FormM
         FrmPreview.LblSaveTo.Text = "."
         LblNewFilename.Text = "."
 
-        Dim Res As String
+        Dim Res As MsgBoxResult
         If OverwrittenCount = 0 Then
             Res = MsgBox("Processing Completed!!!" & vbCrLf & vbCrLf & GetPlurals("File", ProcessedCount) & " Processed. " & vbCrLf &
                                   vbCrLf & "Do you want to open the Output Folder?", MsgBoxStyle.YesNo + MsgBoxStyle.Information, MyAppname)
