@@ -28,8 +28,7 @@ Partial Public Class FormM
                 ' dialog's font. The default font and colour below must come after it, or the
                 ' preview keeps the last chosen font.
                 RBtnNoWM.Checked = True
-                Dim FTS As Font = System.Drawing.SystemFonts.DefaultFont
-                LblWMTextSample.Font = FTS
+                LblWMTextSample.Font = System.Drawing.SystemFonts.DefaultFont
                 LblWMTextSample.ForeColor = Color.Black
                 NUDRenameBetAft.Value = 1
                 NUDReplChar.Value = 1
@@ -84,7 +83,6 @@ Partial Public Class FormM
 #Region "Advance Controls"
     Private Sub TabControl1_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles TabControl1.DrawItem
 
-        Dim r As New Rectangle(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         Dim x As Integer
         Dim y As Integer
 
@@ -98,7 +96,6 @@ Partial Public Class FormM
         Dim tab_text As String = tc.TabPages(e.Index).Text
         Dim sz As SizeF = g.MeasureString(tab_text, tc.Font)
 
-        ' Center the text.
         x = e.Bounds.Left + 6
         ' Text starts 6 px from the left and is centred vertically. With a bounds height of 24 and
         ' a text height of 14, y is top + 5.
@@ -709,18 +706,11 @@ Partial Public Class FormM
     End Sub
 
     Private Sub LBoxSelFiles_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles LBoxSelFiles.DragDrop
-        Dim file As String
-        Dim i As Integer
         ' Every dropped path is added as it is, with no check for duplicates, folders or image
         ' type.
         Dim dataArray As String() = CType(e.Data.GetData(DataFormats.FileDrop), String())
-        i = dataArray.Length
-        Dim dex As Integer = 0
-        For Each file In dataArray
-
-            file = dataArray(dex)
+        For Each file As String In dataArray
             LBoxSelFiles.Items.Add(file)
-            dex = dex + 1
         Next
 
     End Sub

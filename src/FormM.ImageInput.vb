@@ -24,8 +24,7 @@ Partial Public Class FormM
             End If
         ElseIf RBtnSFiles.Checked = True Then
             For Each iFile As String In LBoxSelFiles.Items
-                Dim filepath As String = iFile
-                Dim DirectoryName As String = Path.GetDirectoryName(filepath)
+                Dim DirectoryName As String = Path.GetDirectoryName(iFile)
 
                 ' This is an exact, case-sensitive string match. A folder written with different
                 ' case or a trailing "\" does not match.
@@ -188,14 +187,10 @@ Partial Public Class FormM
         With OpenFileDialog1
             .Title = "Select Image Files"
             If .ShowDialog() = DialogResult.OK Then
-                Dim index As Integer = 0
-                For Each Files As String In .FileNames
-                    Dim strFileName As String = Files
-                    strFileName = .FileNames(index)
+                For Each strFileName As String In .FileNames
                     ' Items are appended without clearing, so a file picked twice is listed, and
                     ' processed, twice.
                     LBoxSelFiles.Items.Add(strFileName)
-                    index += 1
                 Next
             End If
         End With
@@ -207,8 +202,7 @@ Partial Public Class FormM
         '******************************************************************************************************************
         Dim result As DialogResult = FolderBrowserDialog1.ShowDialog()
         If result = DialogResult.OK Then
-            Dim SelectedFolderPath As String = FolderBrowserDialog1.SelectedPath
-            TbxFolderPath.Text = SelectedFolderPath
+            TbxFolderPath.Text = FolderBrowserDialog1.SelectedPath
             If TbxFolderPath.Text <> "" Then
                 If InStr(1, TbxOutputFolder.Text & Path.DirectorySeparatorChar, TbxFolderPath.Text.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar) > 0 Then
                     MsgBox("The Output Folder cannot be within Source Folder!!!", MsgBoxStyle.Critical, MyAppname)
@@ -228,26 +222,13 @@ Partial Public Class FormM
         Try
             Dim dt As New DataTable
 
-            Dim col2 As New DataColumn("Count")
-            dt.Columns.Add(col2)
-
-            Dim col3 As New DataColumn("FullFileName")
-            dt.Columns.Add(col3)
-
-            Dim col As New DataColumn("FilePath")
-            dt.Columns.Add(col)
-
-            Dim col4 As New DataColumn("FileName")
-            dt.Columns.Add(col4)
-
-            Dim col6 As New DataColumn("Extension")
-            dt.Columns.Add(col6)
-
-            Dim col5 As New DataColumn("Size")
-            dt.Columns.Add(col5)
-
-            Dim col7 As New DataColumn("Status")
-            dt.Columns.Add(col7)
+            dt.Columns.Add("Count")
+            dt.Columns.Add("FullFileName")
+            dt.Columns.Add("FilePath")
+            dt.Columns.Add("FileName")
+            dt.Columns.Add("Extension")
+            dt.Columns.Add("Size")
+            dt.Columns.Add("Status")
             dt.Columns.Add("New_Location")
             dt.Columns.Add("New_FileName")
 
@@ -271,7 +252,6 @@ Partial Public Class FormM
 
             If RBtnSFiles.Checked = True Then
                 Dim count As Integer
-                Dim selitemstot As Integer = LBoxSelFiles.Items.Count
                 For Each Item As Object In LBoxSelFiles.Items
                     Dim filepath As String = Item
                     Dim DirectoryName As String = Path.GetDirectoryName(filepath)
@@ -312,7 +292,6 @@ Partial Public Class FormM
                                 ReDim Preserve patharray(pcount + 1)
                             End If
                             patharray(pcount) = SubFolder.FullName
-                            Dim SubfolderpathlengthOrg As Integer = Len(SubFolder.FullName)
                             Dim removedpathname As String = Microsoft.VisualBasic.Right(SubFolder.FullName, Len(SubFolder.FullName) - OriginalPathLen)
                             Dim newoutputfoldername As String = OutputPath & removedpathname
                             ' Output subfolders are created while the source tree is still being
@@ -382,8 +361,7 @@ Partial Public Class FormM
         Dim result As DialogResult = FolderBrowserDialog2.ShowDialog()
 
         If result = DialogResult.OK Then
-            Dim OutputFolder As String = FolderBrowserDialog2.SelectedPath
-            TbxOutputFolder.Text = OutputFolder
+            TbxOutputFolder.Text = FolderBrowserDialog2.SelectedPath
             If TbxFolderPath.Text <> "" Then
                 If InStr(1, TbxOutputFolder.Text & Path.DirectorySeparatorChar, TbxFolderPath.Text.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar) > 0 Then
                     MsgBox("The Output Folder cannot be within Source Folder!!!", MsgBoxStyle.Critical, MyAppname)
@@ -424,18 +402,14 @@ Partial Public Class FormM
         Dim CrpWidth As Single
         Dim CrpHeight As Single
 
-        Dim SelSize As String = CmBxSelectSize.Text
-
         CrpWidth = NUDCropWidth.Minimum
         CrpHeight = NUDCropHeight.Minimum
-        Dim LocUnit As String = CropLocUnit
-        Dim CropSizReturn As Size
 
         Try
             CrpWidth = CInt(NUDCropWidth.Value)
             CrpHeight = CInt(NUDCropHeight.Value)
 
-            If LocUnit = "Pixels" Then
+            If CropLocUnit = "Pixels" Then
                 CrpWidth = CrpWidth * ResizeFactor
                 CrpHeight = CrpHeight * ResizeFactor
             Else
@@ -459,8 +433,7 @@ Partial Public Class FormM
 
         ' The Single values are narrowed to Integer here. VB rounds half to even, so 2.5 becomes
         ' 2.
-        CropSizReturn = New Size(CrpWidth, CrpHeight)
-        Return CropSizReturn
+        Return New Size(CrpWidth, CrpHeight)
 
     End Function
 
@@ -470,10 +443,9 @@ Partial Public Class FormM
         ' Purpose:      Returns the Base Size (Bitmap_Orig = Bitmap_Orig.GetThumbnailImage(wid, hig, Nothing, Nothing))
         '******************************************************************************************************************
 
-        Dim SelectedSize As String = CmBxSelectSize.Text
         Dim Width As Single = 0
         Dim Height As Single = 0
-        Select Case SelectedSize
+        Select Case CmBxSelectSize.Text
             ' "Same Size" yields 1x1 rather than a pixel dimension.
             Case "Same Size"
                 Width = 1
@@ -500,8 +472,7 @@ Partial Public Class FormM
             Invoke(Sub() CmBxSelectSize.Text = DefaultOpSize)
         End If
 
-        Dim SizReturn As Size = New Size(Width, Height)
-        Return SizReturn
+        Return New Size(Width, Height)
     End Function
 
     Private Sub FormM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -598,23 +569,23 @@ Partial Public Class FormM
     End Sub
 
     Private Sub BtnOpenSource_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOpenSource.Click
-        Dim PathSelic As String = TbxFolderPath.Text
-        If Directory.Exists(PathSelic) = False Then
+        Dim FolderPath As String = TbxFolderPath.Text
+        If Directory.Exists(FolderPath) = False Then
             MsgBox("Invalid Source Folder!", MsgBoxStyle.Critical, MyAppname)
             Exit Sub
         End If
         ' Process.Start on a folder path opens it in the shell. The existence check runs first so
         ' a bad path gets a message instead.
-        Process.Start(PathSelic)
+        Process.Start(FolderPath)
     End Sub
 
     Private Sub BtnOpenOutput_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOpenOutput.Click
-        Dim PathSelic As String = TbxOutputFolder.Text
-        If Directory.Exists(PathSelic) = False Then
+        Dim FolderPath As String = TbxOutputFolder.Text
+        If Directory.Exists(FolderPath) = False Then
             MsgBox("Invalid Output Folder!", MsgBoxStyle.Critical, MyAppname)
             Exit Sub
         End If
-        Process.Start(PathSelic)
+        Process.Start(FolderPath)
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
@@ -622,11 +593,10 @@ Partial Public Class FormM
     End Sub
 
     Private Sub FormM_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim q As String = MsgBox("Do you want to exit?", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo, "Exit " & MyAppname & "?")
+        Dim q As MsgBoxResult = MsgBox("Do you want to exit?", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo, "Exit " & MyAppname & "?")
 
-        ' MsgBoxResult.Yes converts to "6". Any other answer keeps the form open and a running
-        ' job going.
-        If q <> 6 Then
+        ' Any answer but Yes keeps the form open and a running job going.
+        If q <> MsgBoxResult.Yes Then
             e.Cancel = True
         Else
             Try

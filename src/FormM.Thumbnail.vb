@@ -8,10 +8,10 @@ Partial Public Class FormM
             Dim callb As New System.Drawing.Image.GetThumbnailImageAbort(AddressOf ThumbnailCallback)
             ' FromFile keeps the source file locked until the image is disposed, so Using releases
             ' it once the thumbnail exists. A missing or unreadable path throws here.
-            Using dummyFileStream As System.Drawing.Image = System.Drawing.Image.FromFile(LblNewFilename.Text)
+            Using SourceImage As System.Drawing.Image = System.Drawing.Image.FromFile(LblNewFilename.Text)
                 ' The thumbnail is always 120 by 120, so non-square sources come out stretched.
                 If PBxThumbnail.Image IsNot Nothing Then PBxThumbnail.Image.Dispose()
-                PBxThumbnail.Image = dummyFileStream.GetThumbnailImage(120, 120, callb, Nothing)
+                PBxThumbnail.Image = SourceImage.GetThumbnailImage(120, 120, callb, Nothing)
             End Using
             'Put new Filename into preview form part:
             FrmPreview.LblSaveTo.Text = LblNewFilename.Text
